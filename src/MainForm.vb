@@ -99,9 +99,9 @@ Public Partial Class MainForm
 
 
         If My.Settings.Debug Then
-            CboDebug.SelectedIndex = 1
-        Else
             CboDebug.SelectedIndex = 0
+        Else
+            CboDebug.SelectedIndex = 1
         End If
 
         If Not String.IsNullOrEmpty(My.Settings.LastFolder) Then Me.OpenFileDialogAddAssemblies.InitialDirectory = My.Settings.LastFolder
@@ -290,13 +290,13 @@ Public Partial Class MainForm
 
     End Sub
 
-    Private Sub ListAssembly_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub ListAssembly_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ListAssembly.KeyDown
         If e.KeyCode = Keys.Delete AndAlso Me.ListAssembly.SelectedItem IsNot Nothing Then
             Me.ListAssembly.Items.Remove(Me.ListAssembly.SelectedItem)
         End If
     End Sub
 
-    Private Sub ChkSignKeyFile_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChkSignKeyFile_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkSignKeyFile.CheckedChanged
         Me.ChkDelayedSign.Enabled = Me.ChkSignKeyFile.Checked
         Me.TxtKeyFile.Enabled = Me.ChkSignKeyFile.Checked
     End Sub
@@ -310,7 +310,7 @@ Public Partial Class MainForm
         End If
 
     End Sub
-    Private Sub ChkGenerateLog_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChkGenerateLog_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkGenerateLog.CheckedChanged
         Me.TxtLogFile.Enabled = Me.ChkGenerateLog.Checked
     End Sub
     Private Sub ButLogFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButLogFile.Click
@@ -544,9 +544,8 @@ Public Partial Class MainForm
         psi.UseShellExecute = False
         psi.FileName = "ilmerge.exe"
 
-        ' File names are case-insensitive on Windows, so this check also covers the ILMerge.exe
-        ' that is started below.
-        If Not File.Exists(Path.Combine(Application.StartupPath, "IlMerge.exe")) Then
+        ' The same ILMerge.exe that is started below.
+        If Not File.Exists(Path.Combine(Application.StartupPath, "ILMerge.exe")) Then
             Dim err As String = "FuZe aborted, because linkers wasn't found, please contact software supplier!"
             progress.AddProgress(MessageType.ErrorMessage, err)
             MessageBox.Show(err, "FuZe cannot continue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -1043,6 +1042,9 @@ Public Partial Class MainForm
         currentproject.CreateDate = DateTime.Now
 
         currentproject.MainAssemblyName = TextBoxMainAssembly.Text
+        currentproject.StrongNameKeyFile = TxtKeyFile.Text
+        currentproject.OutputAssembly = TxtOutputPath.Text
+        currentproject.LogFileName = TxtLogFile.Text
 
         For Each item As String In AssemblyList
             currentproject.Files.Add(New essfiles(item))

@@ -353,6 +353,25 @@ Partial Public Class SplashScreen
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Applies the opacity step: a fade in, or a fade out once CloseForm has made the step
+    ''' negative. Fade-in ticks are counted for StoreIncrements; when the fade out reaches zero the
+    ''' increments are stored and the form closes.
+    ''' </summary>
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        If m_dblOpacityIncrement > 0 Then
+            m_iActualTicks += 1
+            If Opacity < 1 Then Opacity += m_dblOpacityIncrement
+        ElseIf Opacity > 0 Then
+            Opacity += m_dblOpacityIncrement
+        Else
+            timer1.Stop()
+            StoreIncrements()
+            Close()
+        End If
+        lblStatus.Text = ms_sStatus
+    End Sub
+
     Dim TimeDisplayed As Integer
 
     Private Sub timerMaxTime_Tick(sender As Object, e As EventArgs) Handles timerMaxTime.Tick
