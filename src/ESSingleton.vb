@@ -66,8 +66,8 @@ Public Class ESSingleton
     End Sub
 
     Private Shared Function ReadValue(ByVal values As Dictionary(Of String, String), ByVal name As String) As String
-        Dim value As String = String.Empty
-        values.TryGetValue(name, value)
-        Return value
+        Dim value As String = Nothing
+        If values.TryGetValue(name, value) Then Return value
+        Return String.Empty
     End Function
 End Class

@@ -757,7 +757,7 @@ Public Partial Class MainForm
                 ' Nothing happens when the PDF is missing. If AcroRd32.exe cannot be started,
                 ' Process.Start throws and the Catch shows the message.
                 If System.IO.File.Exists(Path.Combine(Application.StartupPath, "TELVILIO Linker Manual.pdf")) Then
-                    System.Diagnostics.Process.Start("AcroRd32.exe", Path.Combine(Application.StartupPath, "TELVILIO Linker Manual.pdf"))
+                    System.Diagnostics.Process.Start("AcroRd32.exe", """" & Path.Combine(Application.StartupPath, "TELVILIO Linker Manual.pdf") & """")
                 End If
             Catch ex As Exception
                 MessageBox.Show("Something went wrong opening the help PDF." & Environment.NewLine & "Please ensure the helpfile (TELVILIO Linker Manual.pdf) is in place and the Acrobat reader is installed", "Cannot open TELVILIO manual", MessageBoxButtons.OK, MessageBoxIcon.Warning)

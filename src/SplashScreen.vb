@@ -369,7 +369,7 @@ Partial Public Class SplashScreen
             StoreIncrements()
             Close()
         End If
-        lblStatus.Text = ms_sStatus
+        If lblStatus.Text <> ms_sStatus Then lblStatus.Text = ms_sStatus
     End Sub
 
     Dim TimeDisplayed As Integer

@@ -1,0 +1,80 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+Public Class WebServiceTests
+
+    <Fact>
+    Public Sub UsageAndBuildReportsReachTheService()
+        Using service As New StandInService("1.0.0")
+            Dim caller As New WebserviceCaller()
+            caller.ReportFuZeUse()
+            Assert.Equal("Usage report 1", service.WaitForLine("Usage report"))
+            caller.ReportFuzeBuild(Path.Combine(Path.GetTempPath(), "sample", "app.exe"))
+            Assert.Equal("Build report 1: app.exe", service.WaitForLine("Build report"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckVersionIsTrueOnlyForANewerVersion()
+        Using service As New StandInService("9.0.0")
+            Dim caller As New WebserviceCaller()
+            Assert.True(caller.CheckVersion())
+            Assert.Equal("9.0.0", caller.RetrievedVersionString)
+        End Using
+        Using service As New StandInService("1.0.0")
+            Assert.False(New WebserviceCaller().CheckVersion())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithNoServiceTheReportFailsWithAMessage()
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        TELVILIO.My.MySettings.Default("dotNetFuze_Obrino_ServiceQuaveTia") = String.Format("http://127.0.0.1:{0}/servicequavetia.asmx", port)
+        Dim failure As WebException = Assert.Throws(Of WebException)(Sub() Call New WebserviceCaller().ReportFuZeUse())
+        Assert.NotEmpty(failure.Message)
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsTheUpdateNoticeForANewerVersion()
+        RunOnUiThread(
+            Sub()
+                Using service As New StandInService("9.0.0"), dialogs As New Dialogs()
+                    Dim form As MainForm = OpenMainWindow(dialogs, service)
+                    Try
+                        Dim notice As FrmUpdate = Nothing
+                        Dialogs.WaitFor(Function()
+                                            notice = Application.OpenForms.OfType(Of FrmUpdate).FirstOrDefault()
+                                            Return notice IsNot Nothing
+                                        End Function)
+                        Assert.Equal("A new version of TELVILIO .NET FuZe is available: 9.0.0", CStr(notice.Invoke(Function() notice.LblNewVersion.Text)))
+                        notice.Invoke(Sub() notice.btnClose.PerformClick())
+                    Finally
+                        form.Dispose()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdatesItemSaysUpToDateForTheProgramsVersion()
+        RunOnUiThread(
+            Sub()
+                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
+                    Dim form As MainForm = OpenMainWindow(dialogs, service)
+                    Try
+                        service.WaitForLine("Version check")
+                        Dialogs.WaitFor(Function() Not form.BackgroundWorker.IsBusy)
+                        dialogs.Expect("Version check complete", "OK")
+                        ClickItem(form.vmcHelp, "Updates")
+                        dialogs.WaitUntilAnswered()
+                        Assert.StartsWith("Version check complete: This version of TELVILIO .NET FuZe is up to date", dialogs.Answered(2))
+                    Finally
+                        form.Dispose()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+End Class
