@@ -64,14 +64,14 @@ Partial Class FrmLicense
         Me.TxtKey.Location = New System.Drawing.Point(138, 71)
         Me.TxtKey.Name = "TxtKey"
         Me.TxtKey.Size = New System.Drawing.Size(274, 22)
-        Me.TxtKey.TabIndex = 4
+        Me.TxtKey.TabIndex = 6
         '
         'btnOK
         '
         Me.btnOK.Location = New System.Drawing.Point(256, 108)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 28)
-        Me.btnOK.TabIndex = 5
+        Me.btnOK.TabIndex = 4
         Me.btnOK.Text = "OK"
         Me.btnOK.UseVisualStyleBackColor = True
         '
@@ -81,7 +81,7 @@ Partial Class FrmLicense
         Me.btnCancel.Location = New System.Drawing.Point(337, 108)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(75, 28)
-        Me.btnCancel.TabIndex = 6
+        Me.btnCancel.TabIndex = 5
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = True
         '

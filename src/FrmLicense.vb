@@ -2,7 +2,8 @@ Imports System.IO
 
 ''' <summary>
 ''' The registration screen: whether this copy is registered, the machine name that the licence
-''' check uses and the registration code.
+''' check uses and the registration code. It opens at start while the splash screen's thread still
+''' paints, so the focus starts on the buttons: Mono shares one text caret among all threads.
 ''' </summary>
 Public Class FrmLicense
 

@@ -234,6 +234,9 @@ Friend Module Samples
         form.Show()
         dialogs.WaitUntilAnswered()
         service.WaitForLine("Usage report")
+        ' Mono shares one text caret among all threads: the splash screen's thread ends first,
+        ' unless the update notice holds it until that is closed.
+        Dialogs.WaitFor(Function() Not Application.OpenForms.OfType(Of SplashScreen).Any() OrElse Application.OpenForms.OfType(Of FrmUpdate).Any())
         Return form
     End Function
 

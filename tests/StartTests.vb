@@ -16,6 +16,7 @@ Public Class StartTests
                         Assert.Equal(5, form.ImageListTreenode.Images.Count)
                         Assert.Equal(10, form.ImageList.Images.Count)
                         Assert.True(form.Text.EndsWith("UNREGISTERED"))
+                        Assert.Equal("False", form.CboDebug.Text)
 
                         ' The Projects band's button shows its menu.
                         Assert.False(form.NaviBandProjects.Visible)
