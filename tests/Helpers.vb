@@ -241,6 +241,33 @@ Friend Module Samples
     End Function
 
     ''' <summary>
+    ''' Runs a test on the shared thread against a main window whose web service stand-in answers
+    ''' this latest version.
+    ''' </summary>
+    Public Sub WithMainWindow(ByVal latestVersion As String, ByVal test As Action(Of MainForm, Dialogs, StandInService))
+        RunOnUiThread(
+            Sub()
+                Using service As New StandInService(latestVersion), dialogs As New Dialogs()
+                    Dim form As MainForm = OpenMainWindow(dialogs, service)
+                    Try
+                        test(form, dialogs, service)
+                    Finally
+                        form.Dispose()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a file with Add exe/dll.
+    ''' </summary>
+    Public Sub AddFile(ByVal form As MainForm, ByVal dialogs As Dialogs, ByVal file As String)
+        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, file)
+        form.ButAddFile.PerformClick()
+        dialogs.WaitUntilAnswered()
+    End Sub
+
+    ''' <summary>
     ''' Clicks the menu item with this caption.
     ''' </summary>
     Public Sub ClickItem(ByVal menu As VistaMenuControl.VistaMenuControl, ByVal caption As String)

@@ -2,218 +2,173 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub AddingTheExeFillsTreeListAndOutputPath()
-        RunOnUiThread(
-            Sub()
-                Dim folder As String = MakeSample()
-                Dim app As String = Path.Combine(folder, "app.exe")
-                Dim [lib] As String = Path.Combine(folder, "lib.dll")
-                File.WriteAllText(Path.Combine(folder, "notnet.exe"), "not an assembly")
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, app)
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal(app, form.TextBoxMainAssembly.Text)
-                        Dim root As TreeNode = form.TreeViewDependencies.Nodes.Cast(Of TreeNode).Single()
-                        Assert.Equal(app, root.Text)
-                        Assert.Equal(0, root.Nodes("lib").ImageIndex)
-                        Assert.Equal(1, root.Nodes("mscorlib").ImageIndex)
-                        Assert.Equal(New Object() {[lib]}, form.ListAssembly.Items.Cast(Of Object).ToArray())
-                        Assert.Equal(Path.Combine(folder, "app_FuZed.exe"), form.TxtOutputPath.Text)
+        Dim folder As String = MakeSample()
+        Dim app As String = Path.Combine(folder, "app.exe")
+        Dim [lib] As String = Path.Combine(folder, "lib.dll")
+        File.WriteAllText(Path.Combine(folder, "notnet.exe"), "not an assembly")
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                AddFile(form, dialogs, app)
+                Assert.Equal(app, form.TextBoxMainAssembly.Text)
+                Dim root As TreeNode = form.TreeViewDependencies.Nodes.Cast(Of TreeNode).Single()
+                Assert.Equal(app, root.Text)
+                Assert.Equal(0, root.Nodes("lib").ImageIndex)
+                Assert.Equal(1, root.Nodes("mscorlib").ImageIndex)
+                Assert.Equal(New Object() {[lib]}, form.ListAssembly.Items.Cast(Of Object).ToArray())
+                Assert.Equal(Path.Combine(folder, "app_FuZed.exe"), form.TxtOutputPath.Text)
 
-                        ' Delete removes the selected assembly; Add exe/dll adds a dll again.
-                        form.ListAssembly.SelectedIndex = 0
-                        Dialogs.Raise(form.ListAssembly, "OnKeyDown", New KeyEventArgs(Keys.Delete))
-                        Assert.Empty(form.ListAssembly.Items)
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, [lib])
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal(New Object() {[lib]}, form.ListAssembly.Items.Cast(Of Object).ToArray())
+                ' Delete removes the selected assembly; Add exe/dll adds a dll again.
+                form.ListAssembly.SelectedIndex = 0
+                Dialogs.Raise(form.ListAssembly, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                Assert.Empty(form.ListAssembly.Items)
+                AddFile(form, dialogs, [lib])
+                Assert.Equal(New Object() {[lib]}, form.ListAssembly.Items.Cast(Of Object).ToArray())
 
-                        ' A main file that is not a .NET assembly is refused with a warning.
-                        form.TextBoxMainAssembly.Clear()
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "notnet.exe"))
-                        dialogs.Expect("not a suitable dotNET assembly", "OK")
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                ' A main file that is not a .NET assembly is refused with a warning.
+                form.TextBoxMainAssembly.Clear()
+                dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "notnet.exe"))
+                dialogs.Expect("not a suitable dotNET assembly", "OK")
+                form.ButAddFile.PerformClick()
+                dialogs.WaitUntilAnswered()
             End Sub)
     End Sub
 
     <Fact>
     Public Sub MergeWritesAnExeThatRunsWithoutTheDll()
-        RunOnUiThread(
-            Sub()
-                Dim folder As String = MakeSample()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "app.exe"))
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                        form.cbxPlatform.SelectedIndex = 0
-                        form.btnMerge.PerformClick()
+        Dim folder As String = MakeSample()
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                AddFile(form, dialogs, Path.Combine(folder, "app.exe"))
+                form.cbxPlatform.SelectedIndex = 0
+                form.btnMerge.PerformClick()
 
-                        Dim progress As FrmProgressInfo = CType(Dialogs.Field(form, "progress"), FrmProgressInfo)
-                        Assert.True(progress.Visible)
-                        Assert.Contains("Adding assembly: " & Path.Combine(folder, "lib.dll"), progress.ListProgress.Items.Cast(Of String))
-                        Assert.Equal("Build report 1: app.exe", service.WaitForLine("Build report"))
+                Dim progress As FrmProgressInfo = CType(Dialogs.Field(form, "progress"), FrmProgressInfo)
+                Assert.True(progress.Visible)
+                Assert.Contains("Adding assembly: " & Path.Combine(folder, "lib.dll"), progress.ListProgress.Items.Cast(Of String))
+                Assert.Equal("Build report 1: app.exe", service.WaitForLine("Build report"))
 
-                        ' The merged exe runs alone in a folder of its own.
-                        Dim merged As String = Path.Combine(folder, "app_FuZed.exe")
-                        Dim alone As String = Path.Combine(folder, "alone", "app_FuZed.exe")
-                        Directory.CreateDirectory(Path.GetDirectoryName(alone))
-                        Dim size As Long = 0
-                        Dialogs.WaitFor(Function()
-                                            Dim written As Long = If(File.Exists(merged), New FileInfo(merged).Length, 0)
-                                            Threading.Thread.Sleep(500)
-                                            Dim done As Boolean = written > 0 AndAlso written = size
-                                            size = written
-                                            Return done
-                                        End Function)
-                        File.Copy(merged, alone)
-                        Dim run As New ProcessStartInfo(alone) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                        Using merge As Process = Process.Start(run)
-                            Assert.Equal("hello from lib", merge.StandardOutput.ReadToEnd().Trim())
-                        End Using
-                        progress.Close()
-                    Finally
-                        form.Dispose()
-                    End Try
+                ' The merged exe runs alone in a folder of its own.
+                Dim merged As String = Path.Combine(folder, "app_FuZed.exe")
+                Dim alone As String = Path.Combine(folder, "alone", "app_FuZed.exe")
+                Directory.CreateDirectory(Path.GetDirectoryName(alone))
+                Dim size As Long = 0
+                Dialogs.WaitFor(Function()
+                                    Dim written As Long = If(File.Exists(merged), New FileInfo(merged).Length, 0)
+                                    Threading.Thread.Sleep(500)
+                                    Dim done As Boolean = written > 0 AndAlso written = size
+                                    size = written
+                                    Return done
+                                End Function)
+                File.Copy(merged, alone)
+                Dim run As New ProcessStartInfo(alone) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Using merge As Process = Process.Start(run)
+                    Assert.Equal("hello from lib", merge.StandardOutput.ReadToEnd().Trim())
                 End Using
+                progress.Close()
             End Sub)
     End Sub
 
     <Fact>
     Public Sub MergeChecksStopABadMerge()
-        RunOnUiThread(
-            Sub()
-                Dim folder As String = MakeSample()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "app.exe"))
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                        Dim output As String = form.TxtOutputPath.Text
+        Dim folder As String = MakeSample()
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                AddFile(form, dialogs, Path.Combine(folder, "app.exe"))
+                Dim output As String = form.TxtOutputPath.Text
 
-                        form.TxtOutputPath.Text = ""
-                        dialogs.Expect("No output name", "OK")
-                        form.btnMerge.PerformClick()
-                        dialogs.WaitUntilAnswered()
+                form.TxtOutputPath.Text = ""
+                dialogs.Expect("No output name", "OK")
+                form.btnMerge.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        form.TxtOutputPath.Text = output
-                        dialogs.Expect("Platform missing.", "OK")
-                        form.btnMerge.PerformClick()
-                        dialogs.WaitUntilAnswered()
+                form.TxtOutputPath.Text = output
+                dialogs.Expect("Platform missing.", "OK")
+                form.btnMerge.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        form.cbxPlatform.SelectedIndex = 0
-                        form.ChkGenerateLog.Checked = True
-                        dialogs.Expect("Logfile not specified.", "OK")
-                        form.btnMerge.PerformClick()
-                        dialogs.WaitUntilAnswered()
+                form.cbxPlatform.SelectedIndex = 0
+                form.ChkGenerateLog.Checked = True
+                dialogs.Expect("Logfile not specified.", "OK")
+                form.btnMerge.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        form.ChkGenerateLog.Checked = False
-                        form.TxtOutputPath.Text = folder & Path.DirectorySeparatorChar
-                        dialogs.Expect("Error", "OK")
-                        form.btnMerge.PerformClick()
-                        dialogs.WaitUntilAnswered()
+                form.ChkGenerateLog.Checked = False
+                form.TxtOutputPath.Text = folder & Path.DirectorySeparatorChar
+                dialogs.Expect("Error", "OK")
+                form.btnMerge.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        form.TxtOutputPath.Text = output
-                        form.TxtKeyFile.Text = Path.Combine(folder, "missing.snk")
-                        dialogs.Expect("Error", "OK")
-                        form.btnMerge.PerformClick()
-                        dialogs.WaitUntilAnswered()
+                form.TxtOutputPath.Text = output
+                form.TxtKeyFile.Text = Path.Combine(folder, "missing.snk")
+                dialogs.Expect("Error", "OK")
+                form.btnMerge.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_NoOutputPath, dialogs.Answered(6))
-                        Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_KeyFileNotExists, dialogs.Answered(7))
-                        Assert.False(File.Exists(output))
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_NoOutputPath, dialogs.Answered(6))
+                Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_KeyFileNotExists, dialogs.Answered(7))
+                Assert.False(File.Exists(output))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub KeyLogAndOutputButtonsFillTheirFields()
-        RunOnUiThread(
-            Sub()
-                Dim folder As String = MakeSample()
-                Dim key As String = Path.Combine(folder, "key.snk")
-                File.WriteAllText(key, "key")
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, key)
-                        form.ButKeyFile.PerformClick()
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "fuze.log"))
-                        form.ButLogFile.PerformClick()
-                        dialogs.ExpectFile("Select a filename", form.SaveFileDialog, Path.Combine(folder, "out.exe"))
-                        form.ButOutputPath.PerformClick()
-                        dialogs.WaitUntilAnswered()
+        Dim folder As String = MakeSample()
+        Dim key As String = Path.Combine(folder, "key.snk")
+        File.WriteAllText(key, "key")
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, key)
+                form.ButKeyFile.PerformClick()
+                dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "fuze.log"))
+                form.ButLogFile.PerformClick()
+                dialogs.ExpectFile("Select a filename", form.SaveFileDialog, Path.Combine(folder, "out.exe"))
+                form.ButOutputPath.PerformClick()
+                dialogs.WaitUntilAnswered()
 
-                        Assert.Equal(key, form.TxtKeyFile.Text)
-                        Assert.True(form.ChkSignKeyFile.Checked AndAlso form.TxtKeyFile.Enabled AndAlso form.ChkDelayedSign.Enabled)
-                        Assert.Equal(Path.Combine(folder, "fuze.log"), form.TxtLogFile.Text)
-                        Assert.True(form.ChkGenerateLog.Checked AndAlso form.TxtLogFile.Enabled)
-                        Assert.Equal(Path.Combine(folder, "out.exe"), form.TxtOutputPath.Text)
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                Assert.Equal(key, form.TxtKeyFile.Text)
+                Assert.True(form.ChkSignKeyFile.Checked AndAlso form.TxtKeyFile.Enabled AndAlso form.ChkDelayedSign.Enabled)
+                Assert.Equal(Path.Combine(folder, "fuze.log"), form.TxtLogFile.Text)
+                Assert.True(form.ChkGenerateLog.Checked AndAlso form.TxtLogFile.Enabled)
+                Assert.Equal(Path.Combine(folder, "out.exe"), form.TxtOutputPath.Text)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub SavedProjectReopensWithEveryField()
-        RunOnUiThread(
-            Sub()
-                Dim folder As String = MakeSample()
-                Dim project As String = Path.Combine(folder, "sample.telvilio")
-                Dim projectAs As String = Path.Combine(folder, "copy.telvilio")
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.ExpectFile("Open", form.OpenFileDialogAddAssemblies, Path.Combine(folder, "app.exe"))
-                        form.ButAddFile.PerformClick()
-                        dialogs.WaitUntilAnswered()
-                        form.ChkSignKeyFile.Checked = True
-                        form.TxtKeyFile.Text = Path.Combine(folder, "key.snk")
-                        form.ChkGenerateLog.Checked = True
-                        form.TxtLogFile.Text = Path.Combine(folder, "fuze.log")
-                        form.CboDebug.Text = "True"
+        Dim folder As String = MakeSample()
+        Dim project As String = Path.Combine(folder, "sample.telvilio")
+        Dim projectAs As String = Path.Combine(folder, "copy.telvilio")
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                AddFile(form, dialogs, Path.Combine(folder, "app.exe"))
+                form.ChkSignKeyFile.Checked = True
+                form.TxtKeyFile.Text = Path.Combine(folder, "key.snk")
+                form.ChkGenerateLog.Checked = True
+                form.TxtLogFile.Text = Path.Combine(folder, "fuze.log")
+                form.CboDebug.Text = "True"
 
-                        dialogs.ExpectFile("Select a filename for the TELVILIO project", form.SaveFileDialog, project)
-                        dialogs.Expect("Save successfull", "OK")
-                        ClickItem(form.vmcProjects, "Save project")
-                        dialogs.ExpectFile("Select a filename for the TELVILIO project", form.SaveFileDialog, projectAs)
-                        ClickItem(form.vmcProjects, "Save project as")
-                        dialogs.Expect("Start new project?", "Yes")
-                        ClickItem(form.vmcProjects, "New project")
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal("", form.TextBoxMainAssembly.Text & form.TxtKeyFile.Text & form.TxtLogFile.Text & form.TxtOutputPath.Text)
+                dialogs.ExpectFile("Select a filename for the TELVILIO project", form.SaveFileDialog, project)
+                dialogs.Expect("Save successfull", "OK")
+                ClickItem(form.vmcProjects, "Save project")
+                dialogs.ExpectFile("Select a filename for the TELVILIO project", form.SaveFileDialog, projectAs)
+                ClickItem(form.vmcProjects, "Save project as")
+                dialogs.Expect("Start new project?", "Yes")
+                ClickItem(form.vmcProjects, "New project")
+                dialogs.WaitUntilAnswered()
+                Assert.Equal("", form.TextBoxMainAssembly.Text & form.TxtKeyFile.Text & form.TxtLogFile.Text & form.TxtOutputPath.Text)
 
-                        For Each saved As String In New String() {project, projectAs}
-                            dialogs.ExpectFile("Select an TELVILIO project file", form.OpenFileDialog, saved)
-                            ClickItem(form.vmcProjects, "Open project")
-                            dialogs.WaitUntilAnswered()
-                            Assert.Equal(Path.Combine(folder, "app.exe"), form.TextBoxMainAssembly.Text)
-                            Assert.Equal(Path.Combine(folder, "key.snk"), form.TxtKeyFile.Text)
-                            Assert.Equal(Path.Combine(folder, "fuze.log"), form.TxtLogFile.Text)
-                            Assert.Equal(Path.Combine(folder, "app_FuZed.exe"), form.TxtOutputPath.Text)
-                            Assert.True(form.ChkSignKeyFile.Checked AndAlso form.ChkGenerateLog.Checked)
-                            Assert.Equal("True", form.CboDebug.Text)
-                            form.TxtOutputPath.Clear()
-                        Next
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                For Each saved As String In New String() {project, projectAs}
+                    dialogs.ExpectFile("Select an TELVILIO project file", form.OpenFileDialog, saved)
+                    ClickItem(form.vmcProjects, "Open project")
+                    dialogs.WaitUntilAnswered()
+                    Assert.Equal(Path.Combine(folder, "app.exe"), form.TextBoxMainAssembly.Text)
+                    Assert.Equal(Path.Combine(folder, "key.snk"), form.TxtKeyFile.Text)
+                    Assert.Equal(Path.Combine(folder, "fuze.log"), form.TxtLogFile.Text)
+                    Assert.Equal(Path.Combine(folder, "app_FuZed.exe"), form.TxtOutputPath.Text)
+                    Assert.True(form.ChkSignKeyFile.Checked AndAlso form.ChkGenerateLog.Checked)
+                    Assert.Equal("True", form.CboDebug.Text)
+                    form.TxtOutputPath.Clear()
+                Next
             End Sub)
     End Sub
 
@@ -254,22 +209,15 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub IncludingTheFrameworkAsksTheUnlicensedVersionToRegister()
-        RunOnUiThread(
-            Sub()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.Expect("Unlicensed limitations!", "Cancel")
-                        Dialogs.Raise(form.cbxIncludeFramework, "OnClick", EventArgs.Empty)
-                        dialogs.WaitUntilAnswered()
-                        Assert.True(form.cbxIncludeFramework.Checked)
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                dialogs.Expect("Unlicensed limitations!", "Cancel")
+                Dialogs.Raise(form.cbxIncludeFramework, "OnClick", EventArgs.Empty)
+                dialogs.WaitUntilAnswered()
+                Assert.True(form.cbxIncludeFramework.Checked)
 
-                        ClickItem(form.vmcProjects, "Exit")
-                        Assert.True(form.IsDisposed)
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                ClickItem(form.vmcProjects, "Exit")
+                Assert.True(form.IsDisposed)
             End Sub)
     End Sub
 End Class

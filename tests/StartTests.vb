@@ -4,31 +4,24 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainWindowComesUpWithBandsMenusAndTree()
-        RunOnUiThread(
-            Sub()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        Dim bar As NaviBar = Dialogs.FindControls(Of NaviBar)(form).Single()
-                        Assert.Equal(New String() {"Help / Info", "Projects"}, Dialogs.FindControls(Of NaviBand)(bar).Select(Function(b) b.Text).ToArray())
-                        Assert.Equal(7, form.vmcProjects.Items.Count)
-                        Assert.Equal(4, form.vmcHelp.Items.Count)
-                        Assert.Equal(5, form.ImageListTreenode.Images.Count)
-                        Assert.Equal(10, form.ImageList.Images.Count)
-                        Assert.True(form.Text.EndsWith("UNREGISTERED"))
-                        Assert.Equal("False", form.CboDebug.Text)
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                Dim bar As NaviBar = Dialogs.FindControls(Of NaviBar)(form).Single()
+                Assert.Equal(New String() {"Help / Info", "Projects"}, Dialogs.FindControls(Of NaviBand)(bar).Select(Function(b) b.Text).ToArray())
+                Assert.Equal(7, form.vmcProjects.Items.Count)
+                Assert.Equal(4, form.vmcHelp.Items.Count)
+                Assert.Equal(5, form.ImageListTreenode.Images.Count)
+                Assert.Equal(10, form.ImageList.Images.Count)
+                Assert.True(form.Text.EndsWith("UNREGISTERED"))
+                Assert.Equal("False", form.CboDebug.Text)
 
-                        ' The Projects band's button shows its menu.
-                        Assert.False(form.NaviBandProjects.Visible)
-                        Dialogs.ClickButton(bar, "Projects")
-                        Assert.True(form.NaviBandProjects.Visible)
-                        Assert.Same(form.NaviBandProjects, bar.ActiveBand)
+                ' The Projects band's button shows its menu.
+                Assert.False(form.NaviBandProjects.Visible)
+                Dialogs.ClickButton(bar, "Projects")
+                Assert.True(form.NaviBandProjects.Visible)
+                Assert.Same(form.NaviBandProjects, bar.ActiveBand)
 
-                        service.WaitForLine("Usage report")
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+                service.WaitForLine("Usage report")
             End Sub)
     End Sub
 End Class

@@ -39,42 +39,28 @@ Public Class WebServiceTests
 
     <Fact>
     Public Sub StartShowsTheUpdateNoticeForANewerVersion()
-        RunOnUiThread(
-            Sub()
-                Using service As New StandInService("9.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        Dim notice As FrmUpdate = Nothing
-                        Dialogs.WaitFor(Function()
-                                            notice = Application.OpenForms.OfType(Of FrmUpdate).FirstOrDefault()
-                                            Return notice IsNot Nothing
-                                        End Function)
-                        Assert.Equal("A new version of TELVILIO .NET FuZe is available: 9.0.0", CStr(notice.Invoke(Function() notice.LblNewVersion.Text)))
-                        notice.Invoke(Sub() notice.btnClose.PerformClick())
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+        WithMainWindow("9.0.0",
+            Sub(form, dialogs, service)
+                Dim notice As FrmUpdate = Nothing
+                Dialogs.WaitFor(Function()
+                                    notice = Application.OpenForms.OfType(Of FrmUpdate).FirstOrDefault()
+                                    Return notice IsNot Nothing
+                                End Function)
+                Assert.Equal("A new version of TELVILIO .NET FuZe is available: 9.0.0", CStr(notice.Invoke(Function() notice.LblNewVersion.Text)))
+                notice.Invoke(Sub() notice.btnClose.PerformClick())
             End Sub)
     End Sub
 
     <Fact>
     Public Sub UpdatesItemSaysUpToDateForTheProgramsVersion()
-        RunOnUiThread(
-            Sub()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        service.WaitForLine("Version check")
-                        Dialogs.WaitFor(Function() Not form.BackgroundWorker.IsBusy)
-                        dialogs.Expect("Version check complete", "OK")
-                        ClickItem(form.vmcHelp, "Updates")
-                        dialogs.WaitUntilAnswered()
-                        Assert.StartsWith("Version check complete: This version of TELVILIO .NET FuZe is up to date", dialogs.Answered(2))
-                    Finally
-                        form.Dispose()
-                    End Try
-                End Using
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                service.WaitForLine("Version check")
+                Dialogs.WaitFor(Function() Not form.BackgroundWorker.IsBusy)
+                dialogs.Expect("Version check complete", "OK")
+                ClickItem(form.vmcHelp, "Updates")
+                dialogs.WaitUntilAnswered()
+                Assert.StartsWith("Version check complete: This version of TELVILIO .NET FuZe is up to date", dialogs.Answered(2))
             End Sub)
     End Sub
 End Class
