@@ -56,8 +56,7 @@ Friend Class Dialogs
         If expected.Count = 0 Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Visible AndAlso f.Text = expected.Peek().Item1 AndAlso expected.Peek().Item3.Invoke() Then
-                Dim text As Object = If(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance), Nothing)
-                Answered.Add(f.Text & If(text Is Nothing, "", ": " & CStr(CType(text, FieldInfo).GetValue(f))))
+                Answered.Add(Describe(f))
                 ' The answer runs after this tick, so that a dialog it opens is answered too.
                 Dim answer As Action(Of Form) = expected.Dequeue().Item2
                 f.BeginInvoke(Sub() answer(f))
@@ -65,6 +64,14 @@ Friend Class Dialogs
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' The form's title and, for a message box, its text.
+    ''' </summary>
+    Private Shared Function Describe(ByVal f As Form) As String
+        Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f)))
+    End Function
 
     Public Shared Sub ClickButton(ByVal parent As Control, ByVal text As String)
         FindControls(Of Button)(parent).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
@@ -97,7 +104,7 @@ Friend Class Dialogs
     Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 60)
         Dim until As DateTime = DateTime.Now.AddSeconds(seconds)
         While Not condition()
-            If DateTime.Now > until Then Throw New TimeoutException("The condition was not met in time. Open: " & String.Join(" | ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & CStr(If(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), "")))))
+            If DateTime.Now > until Then Throw New TimeoutException("The condition was not met in time. Open: " & String.Join(" | ", Application.OpenForms.Cast(Of Form).Select(AddressOf Describe)))
             Application.DoEvents()
             Thread.Sleep(20)
         End While

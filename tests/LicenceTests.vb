@@ -47,40 +47,36 @@ Public Class LicenceTests
         File.WriteAllText(Path.Combine(reader, "AcroRd32.exe"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
         Process.Start("chmod", "+x " & Path.Combine(reader, "AcroRd32.exe")).WaitForExit()
         Environment.SetEnvironmentVariable("PATH", reader & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
-        RunOnUiThread(
-            Sub()
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Dim licence As FrmLicense = Nothing
-                    Dim about As FrmAbout = Nothing
-                    Try
-                        dialogs.Expect("TELVILIO .NET FuZe registration", Sub(f)
-                                                                              licence = CType(f, FrmLicense)
-                                                                              licence.TxtKey.Text = "ABCD-1234"
-                                                                              licence.btnOK.PerformClick()
-                                                                          End Sub)
-                        ClickItem(form.vmcHelp, "License")
-                        dialogs.Expect("Info", Sub(f)
-                                                   about = CType(f, FrmAbout)
-                                                   about.btnOK.PerformClick()
-                                               End Sub)
-                        ClickItem(form.vmcHelp, "Info")
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal("This copy of TELVILIO .NET FuZe is not registered.", licence.LblStatus.Text)
-                        Assert.Equal(Environment.MachineName, licence.LblMachine.Text)
-                        Assert.Equal(DialogResult.OK, licence.DialogResult)
-                        Assert.Contains("Key=ABCD-1234", File.ReadAllLines(Path.Combine(Application.StartupPath, "TELVILIO.ini")))
-                        Assert.Equal("Version 1.0", about.LblVersion.Text)
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
+                Dim licence As FrmLicense = Nothing
+                Dim about As FrmAbout = Nothing
+                Try
+                    dialogs.Expect("TELVILIO .NET FuZe registration", Sub(f)
+                                                                          licence = CType(f, FrmLicense)
+                                                                          licence.TxtKey.Text = "ABCD-1234"
+                                                                          licence.btnOK.PerformClick()
+                                                                      End Sub)
+                    ClickItem(form.vmcHelp, "License")
+                    dialogs.Expect("Info", Sub(f)
+                                               about = CType(f, FrmAbout)
+                                               about.btnOK.PerformClick()
+                                           End Sub)
+                    ClickItem(form.vmcHelp, "Info")
+                    dialogs.WaitUntilAnswered()
+                    Assert.Equal("This copy of TELVILIO .NET FuZe is not registered.", licence.LblStatus.Text)
+                    Assert.Equal(Environment.MachineName, licence.LblMachine.Text)
+                    Assert.Equal(DialogResult.OK, licence.DialogResult)
+                    Assert.Contains("Key=ABCD-1234", File.ReadAllLines(Path.Combine(Application.StartupPath, "TELVILIO.ini")))
+                    Assert.Equal("Version 1.0", about.LblVersion.Text)
 
-                        ClickItem(form.vmcHelp, "Help")
-                        Dialogs.WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Length > 0)
-                        Assert.Equal(Path.Combine(Application.StartupPath, "TELVILIO Linker Manual.pdf"), File.ReadAllText(opened).Trim())
-                    Finally
-                        form.Dispose()
-                        File.Delete(Path.Combine(Application.StartupPath, "TELVILIO.ini"))
-                        ESSingleton.Instance.ReloadIniValues()
-                    End Try
-                End Using
+                    ClickItem(form.vmcHelp, "Help")
+                    Dialogs.WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Length > 0)
+                    Assert.Equal(Path.Combine(Application.StartupPath, "TELVILIO Linker Manual.pdf"), File.ReadAllText(opened).Trim())
+                Finally
+                    File.Delete(Path.Combine(Application.StartupPath, "TELVILIO.ini"))
+                    ESSingleton.Instance.ReloadIniValues()
+                End Try
             End Sub)
     End Sub
 End Class

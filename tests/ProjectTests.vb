@@ -174,36 +174,32 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub OptionsAreSavedAndShownWhenReopened()
-        RunOnUiThread(
-            Sub()
+        WithMainWindow("1.0.0",
+            Sub(form, dialogs, service)
                 Dim shown As String = Nothing
-                Using service As New StandInService("1.0.0"), dialogs As New Dialogs()
-                    Dim form As MainForm = OpenMainWindow(dialogs, service)
-                    Try
-                        dialogs.Expect("Options for TELVILIO .NET FuZe", Sub(f)
-                                                                             CType(f, FrmOptions).TextBoxFramework20.Text = "/opt/framework/v2.0"
-                                                                             CType(f, FrmOptions).btnClose.PerformClick()
-                                                                         End Sub)
-                        dialogs.Expect("", "OK")
-                        ClickItem(form.vmcProjects, "Options")
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal("Changes saved!", dialogs.Answered(3).Substring(2))
+                Try
+                    dialogs.Expect("Options for TELVILIO .NET FuZe", Sub(f)
+                                                                         CType(f, FrmOptions).TextBoxFramework20.Text = "/opt/framework/v2.0"
+                                                                         CType(f, FrmOptions).btnClose.PerformClick()
+                                                                     End Sub)
+                    dialogs.Expect("", "OK")
+                    ClickItem(form.vmcProjects, "Options")
+                    dialogs.WaitUntilAnswered()
+                    Assert.Equal("Changes saved!", dialogs.Answered(3).Substring(2))
 
-                        ESSingleton.Instance.FrameworkPathV20 = ""
-                        ESSingleton.Instance.ReloadIniValues()
-                        dialogs.Expect("Options for TELVILIO .NET FuZe", Sub(f)
-                                                                             shown = CType(f, FrmOptions).TextBoxFramework20.Text
-                                                                             f.Close()
-                                                                         End Sub)
-                        ClickItem(form.vmcProjects, "Options")
-                        dialogs.WaitUntilAnswered()
-                        Assert.Equal("/opt/framework/v2.0", shown)
-                    Finally
-                        form.Dispose()
-                        File.Delete(Path.Combine(Application.StartupPath, "TELVILIO.ini"))
-                        ESSingleton.Instance.ReloadIniValues()
-                    End Try
-                End Using
+                    ESSingleton.Instance.FrameworkPathV20 = ""
+                    ESSingleton.Instance.ReloadIniValues()
+                    dialogs.Expect("Options for TELVILIO .NET FuZe", Sub(f)
+                                                                         shown = CType(f, FrmOptions).TextBoxFramework20.Text
+                                                                         f.Close()
+                                                                     End Sub)
+                    ClickItem(form.vmcProjects, "Options")
+                    dialogs.WaitUntilAnswered()
+                    Assert.Equal("/opt/framework/v2.0", shown)
+                Finally
+                    File.Delete(Path.Combine(Application.StartupPath, "TELVILIO.ini"))
+                    ESSingleton.Instance.ReloadIniValues()
+                End Try
             End Sub)
     End Sub
 
