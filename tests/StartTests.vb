@@ -15,6 +15,15 @@ Public Class StartTests
                 Assert.True(form.Text.EndsWith("UNREGISTERED"))
                 Assert.Equal("False", form.CboDebug.Text)
 
+                ' The middle column's buttons and boxes show whole inside every control that holds them.
+                For Each c As Control In New Control() {form.ButAddFile, form.ButKeyFile, form.ButLogFile, form.ButOutputPath, form.cbxPlatform, form.btnMerge}
+                    Dim holder As Control = c.Parent
+                    While holder IsNot Nothing
+                        Assert.True(holder.RectangleToScreen(holder.ClientRectangle).Contains(c.RectangleToScreen(c.ClientRectangle)), c.Name & " is cut by " & holder.Name)
+                        holder = holder.Parent
+                    End While
+                Next
+
                 ' The Projects band's button shows its menu.
                 Assert.False(form.NaviBandProjects.Visible)
                 Dialogs.ClickButton(bar, "Projects")

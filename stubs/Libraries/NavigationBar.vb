@@ -114,6 +114,14 @@ Namespace Guifreaks.NavigationBar
             End If
         End Sub
 
+        ''' <summary>
+        ''' The form resumes the bar's layout without performing it, so the bar lays out when shown.
+        ''' </summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            PerformLayout()
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             SuspendLayout()
         End Sub
