@@ -2,6 +2,9 @@ Class QuaveTiaRegistryException : Inherits ApplicationException
     Public Sub New(ByVal message As String)
         MyBase.New(message)
     End Sub
+    Public Sub New(ByVal message As String, ByVal innerException As Exception)
+        MyBase.New(message, innerException)
+    End Sub
 End Class
 
 Public Class RegistryAccess
@@ -13,43 +16,48 @@ Public Class RegistryAccess
     Public Shared Function GetStringRegistryValue(ByVal key As String, ByVal subkey As String, ByVal defaultValue As String) As String
         Dim result As String = defaultValue
         Try
-            Dim sKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, False).OpenSubKey(COMPANY_NAME).OpenSubKey(key, False)
-            If sKey IsNot Nothing Then
-                For Each skey2 As String In sKey.GetValueNames()
-                    If skey2 = subkey Then
-                        result = DirectCast(sKey.GetValue(skey2), String)
-                    End If
-                Next
-            End If
+            ' A key that is missing, as on the first run, leaves the default value.
+            Using softwareKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, False), companyKey As Microsoft.Win32.RegistryKey = softwareKey?.OpenSubKey(COMPANY_NAME), sKey As Microsoft.Win32.RegistryKey = companyKey?.OpenSubKey(key, False)
+                If sKey IsNot Nothing Then
+                    For Each skey2 As String In sKey.GetValueNames()
+                        If skey2 = subkey Then
+                            result = DirectCast(sKey.GetValue(skey2), String)
+                        End If
+                    Next
+                End If
+            End Using
             Return result
         Catch ex As Exception
-            Dim myexception As QuaveTiaRegistryException = New QuaveTiaRegistryException("Congratulations! You have found an error in our program! Maybe the key wasn't there?? Please inform Evmeren about this wonderfull news")
+            Dim myexception As QuaveTiaRegistryException = New QuaveTiaRegistryException("Congratulations! You have found an error in our program! Maybe the key wasn't there?? Please inform Evmeren about this wonderfull news", ex)
             myexception.HelpLink = "http://www.quavetia.example"
             Throw myexception
         End Try
     End Function
 
     Public Shared Sub SetStringRegistryValue(ByVal key As String, ByVal subkey As String, ByVal stringValue As String)
-        Dim sKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, True).OpenSubKey(COMPANY_NAME)
-        Dim userName As String = System.Environment.UserDomainName + "\" + System.Environment.UserName
-        If Not sKey Is Nothing Then
-            Dim security As New System.Security.AccessControl.RegistrySecurity()
-            security.AddAccessRule(New System.Security.AccessControl.RegistryAccessRule(userName _
-            , System.Security.AccessControl.RegistryRights.QueryValues _
-            Or System.Security.AccessControl.RegistryRights.EnumerateSubKeys _
-            Or System.Security.AccessControl.RegistryRights.Notify _
-            Or System.Security.AccessControl.RegistryRights.Delete _
-            Or System.Security.AccessControl.RegistryRights.ReadPermissions, System.Security.AccessControl.InheritanceFlags.None _
-            , System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
+        ' The company and application keys are made when they are missing.
+        Using softwareKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, True), sKey As Microsoft.Win32.RegistryKey = softwareKey.CreateSubKey(COMPANY_NAME)
+            Dim userName As String = System.Environment.UserDomainName + "\" + System.Environment.UserName
+            If Not sKey Is Nothing Then
+                Dim security As New System.Security.AccessControl.RegistrySecurity()
+                security.AddAccessRule(New System.Security.AccessControl.RegistryAccessRule(userName _
+                , System.Security.AccessControl.RegistryRights.QueryValues _
+                Or System.Security.AccessControl.RegistryRights.EnumerateSubKeys _
+                Or System.Security.AccessControl.RegistryRights.Notify _
+                Or System.Security.AccessControl.RegistryRights.Delete _
+                Or System.Security.AccessControl.RegistryRights.ReadPermissions, System.Security.AccessControl.InheritanceFlags.None _
+                , System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
 
-            Dim sApp As Microsoft.Win32.RegistryKey = sKey.OpenSubKey(key, True)
-            If sApp IsNot Nothing Then
-                ' Assign security before setting values!
-                sApp.SetAccessControl(security)
-                ' Setting values
-                sApp.SetValue(subkey, stringValue)
+                Using sApp As Microsoft.Win32.RegistryKey = sKey.CreateSubKey(key)
+                    If sApp IsNot Nothing Then
+                        ' Assign security before setting values!
+                        sApp.SetAccessControl(security)
+                        ' Setting values
+                        sApp.SetValue(subkey, stringValue)
+                    End If
+                End Using
             End If
-        End If
+        End Using
     End Sub
     
     Private Shared Function GenerateHash(ByVal SourceText As String) As String

@@ -26,7 +26,8 @@ Public Partial Class MainForm
     Private progress As FrmProgressInfo
     Private currentproject As New TELVILIOLinkerProject
     ''' <summary>
-    ''' The depth budget for RecursiveLoadAssemblies, shared by all trees built in this form.
+    ''' The count of descents for RecursiveLoadAssemblies, reset for each tree that
+    ''' LoadAssembliesToTreeview builds.
     ''' </summary>
     Private counter As Integer = 0
     Dim telvilioInstance As ESSingleton
@@ -249,9 +250,9 @@ Public Partial Class MainForm
                 Next
 
                 If Not bExists Then
-                    ' Any path containing ".exe" (case-sensitive) becomes the main assembly and
+                    ' Any path containing ".exe" (in any case) becomes the main assembly and
                     ' rebuilds the tree. In a multi-selection the last such file wins.
-                    If files(i).IndexOf(".exe") > -1 Then
+                    If files(i).ToLower.IndexOf(".exe") > -1 Then
                         TextBoxMainAssembly.Text = files(i)
                         LoadAssembliesToTreeview(files(i), True)
                         'Set outputpath.
@@ -407,12 +408,14 @@ Public Partial Class MainForm
         If Me.TxtOutputPath.Text.Trim.Length = 0 Then
             Me.ButOutputPath.Focus()
             MessageBox.Show("Please specify an output assemblyname first", "No output name", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Cursor = Cursors.Default
             Return
         End If
 
         If Me.cbxPlatform.Text.Trim.Length = 0 Then
             MessageBox.Show("Please select a platform first", "Platform missing.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.cbxPlatform.Focus()
+            Me.Cursor = Cursors.Default
             Return
         End If
 
@@ -422,6 +425,7 @@ Public Partial Class MainForm
             If Me.TxtLogFile.Text.Length = 0 Then
                 MessageBox.Show("Specify a logfile first or uncheck the log option", "Logfile not specified.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Me.ButLogFile.Focus()
+                Me.Cursor = Cursors.Default
                 Return
             End If
 
@@ -434,6 +438,7 @@ Public Partial Class MainForm
             MessageBox.Show(My.Resources.Messages.Error_NoOutputPath, _
                             My.Resources.Messages.ErrorTerm, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.TxtOutputPath.Focus()
+            Me.Cursor = Cursors.Default
             Return
         Else
             Me.TxtOutputPath.Text = Me.TxtOutputPath.Text.Trim
@@ -445,6 +450,7 @@ Public Partial Class MainForm
             If Not File.Exists(Me.TxtKeyFile.Text) Then
                 MessageBox.Show(My.Resources.Messages.Error_KeyFileNotExists, _
                                 My.Resources.Messages.ErrorTerm, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.Cursor = Cursors.Default
                 Return
             End If
         End If
@@ -463,6 +469,7 @@ Public Partial Class MainForm
             Catch
                 MessageBox.Show(My.Resources.Messages.Error_OutputPathInUse, _
                                       My.Resources.Messages.ErrorTerm, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.Cursor = Cursors.Default
                 Return
             End Try
         End If
@@ -549,6 +556,9 @@ Public Partial Class MainForm
             Dim err As String = "FuZe aborted, because linkers wasn't found, please contact software supplier!"
             progress.AddProgress(MessageType.ErrorMessage, err)
             MessageBox.Show(err, "FuZe cannot continue", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            progress.EnableButtons(True)
+            Me.EnableForm(True)
+            Me.Cursor = Cursors.Default
             Return
         End If
         psi.FileName = Path.Combine(Application.StartupPath, "IlMerge.exe")
@@ -562,6 +572,8 @@ Public Partial Class MainForm
         If Me.TxtLogFile.Text.Length > 0 And Me.ChkGenerateLog.Checked Then psi.Arguments = psi.Arguments & " /log:""" & Me.TxtLogFile.Text & """"
         If Me.cbxClosed.Checked Then psi.Arguments = psi.Arguments & " /closed " 'Default. If checked, then all references will be merged, so output 1 single assembly.
         If Me.ChkCopyAttributes.Checked Then psi.Arguments = psi.Arguments & " /copyattrs "
+        If Me.ChkSignKeyFile.Checked Then psi.Arguments = psi.Arguments & " /keyfile:""" & Me.TxtKeyFile.Text & """"
+        If Me.ChkSignKeyFile.Checked And Me.ChkDelayedSign.Checked Then psi.Arguments = psi.Arguments & " /delaysign "
         ' /ndebug is added only when "False" is selected. Without it the merger writes a .pdb.
         If CboDebug.Text.ToLower = "false" Then psi.Arguments = psi.Arguments & " /ndebug "
         If Me.cbxILMerge.Checked Then
@@ -569,7 +581,7 @@ Public Partial Class MainForm
         End If
 
         ' Create full merge and build assembly.
-        System.Diagnostics.Process.Start(Path.Combine(Application.StartupPath, "ILMerge.exe"), psi.Arguments)
+        Dim merge As Process = System.Diagnostics.Process.Start(Path.Combine(Application.StartupPath, "ILMerge.exe"), psi.Arguments)
 
 
         psi.CreateNoWindow = True
@@ -577,11 +589,21 @@ Public Partial Class MainForm
         Try
             progress.AddProgress(MessageType.Build, "Building")
             progress.AddProgress(MessageType.Line, "")
+            ' The windows are kept painted until the merger is done, and its exit code tells
+            ' whether it merged.
+            While Not merge.WaitForExit(100)
+                Application.DoEvents()
+            End While
+            If merge.ExitCode = 0 Then
+                progress.AddProgress(MessageType.Roundup, "Ready")
+            Else
+                progress.AddProgress(MessageType.ErrorMessage, My.Resources.Messages.Error_CantMerge)
+            End If
 
         Catch
             'Do nothing
         Finally
-            progress.AddProgress(MessageType.Roundup, "Ready")
+            merge.Dispose()
             progress.AddProgress(MessageType.Line, "")
             progress.AddProgress(MessageType.Roundup, Me.TxtOutputPath.Text)
             progress.TargetName = Me.TxtOutputPath.Text
@@ -691,7 +713,7 @@ Public Partial Class MainForm
         Else
 
             ' An output under 4096 bytes is reported as a failed merge.
-            If Not fi.Exists Or fi.Length < 4096 Then
+            If Not fi.Exists OrElse fi.Length < 4096 Then
                 MessageBox.Show(My.Resources.Messages.Error_CantMerge, My.Resources.Messages.ErrorTerm, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 MessageBox.Show(My.Resources.Messages.AssembliesMerged, My.Resources.Messages.Done, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -770,6 +792,11 @@ Public Partial Class MainForm
                 ' If the worker is still busy, RunWorkerAsync throws InvalidOperationException,
                 ' and the empty Catch below absorbs it.
                 BackgroundWorker.RunWorkerAsync()
+                ' The flag is read once the check has completed.
+                While BackgroundWorker.IsBusy
+                    Application.DoEvents()
+                    Thread.Sleep(50)
+                End While
 
                 If Not NewVersionAvailable Then
 
@@ -791,6 +818,7 @@ Public Partial Class MainForm
     Private Sub LoadAssembliesToTreeview(ByVal assemblyname As String, ByVal clearTreeview As Boolean)
 
         If clearTreeview Then TreeViewDependencies.Nodes.Clear()
+        counter = 0
         Dim rootnode As TreeNode
         Dim internodeimage As Integer
         Dim node As TreeNode
@@ -839,7 +867,7 @@ Public Partial Class MainForm
                     Dim ass As New assemblymember
                     ass.filename = item.Name
                     ass.frameworkmember = (internodeimage = 1)
-                    ass.PublicKeyToken = item.GetPublicKeyToken.ToString
+                    ass.PublicKeyToken = BitConverter.ToString(item.GetPublicKeyToken).Replace("-", "").ToLower
                     ass.AssemblyLocation = item.FullName
                     currentproject.assemblymembers.Add(ass)
 
@@ -940,9 +968,8 @@ Public Partial Class MainForm
                     node.Tag = String.Format("File: {0}.dll  Info: {1}", item.Name, item.FullName)
                     AssemblyList.Add(String.Format("{0}.dll", newassemblyname))
 
-                    ' counter is never reset in this class, so the cap of 1000 descents covers
-                    ' every tree built while the form lives. Past the cap, nodes are still added
-                    ' but no longer expanded.
+                    ' counter is reset for each tree, so the cap of 1000 descents covers one
+                    ' tree. Past the cap, nodes are still added but no longer expanded.
                     If counter < 1000 Then
                         counter = counter + 1
 
@@ -960,6 +987,8 @@ Public Partial Class MainForm
     Private Sub StartNewProject()
 
         ListAssembly.Items.Clear()
+        currentproject = New TELVILIOLinkerProject
+        AssemblyList.Clear()
 
         TextBoxMainAssembly.Text = String.Empty
         ToolStripStatusLabel.Text = "New project created (not saved yet!)"
@@ -1047,7 +1076,8 @@ Public Partial Class MainForm
         currentproject.LogFileName = TxtLogFile.Text
 
         For Each item As String In AssemblyList
-            currentproject.Files.Add(New essfiles(item))
+            ' A file saved before is not added again.
+            If Not currentproject.Files.Exists(Function(f) f.FileName = item) Then currentproject.Files.Add(New essfiles(item))
         Next
 
         Loader.SaveConfigFile(Of TELVILIOLinkerProject)(currentproject, filename, False)

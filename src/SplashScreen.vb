@@ -201,11 +201,11 @@ Partial Public Class SplashScreen
         m_dblLastCompletionFraction = m_dblCompletionFraction
 
         ' This needs stored fractions, and m_iIndex must be positive and below their count. With
-        ' m_iIndex 1 and three stored entries the value is 1. Any positive index outside that
-        ' range also gives 1, and zero or a negative index gives 0.
+        ' m_iIndex 1 and three stored entries the value is the second stored fraction. Any positive
+        ' index outside that range gives 1, and zero or a negative index gives 0.
         If (Not m_alPreviousCompletionFraction Is Nothing) AndAlso m_iIndex < m_alPreviousCompletionFraction.Count AndAlso m_iIndex > 0 Then
             ' we know what the answer is
-            m_dblCompletionFraction = m_iIndex
+            m_dblCompletionFraction = CDbl(m_alPreviousCompletionFraction(m_iIndex))
         Else
             If m_iIndex > 0 Then
                 ' This is the last time
@@ -316,8 +316,9 @@ Partial Public Class SplashScreen
                             ' rectangle starting at 0 is never painted.
                             If m_rProgress.Width > 0 AndAlso m_rProgress.Height > 0 AndAlso m_rProgress.X > 0 AndAlso m_rProgress.Y > 0 Then
 
-                                Dim brush As New LinearGradientBrush(m_rProgress, quavetiagrey, quavetiagreen, LinearGradientMode.Horizontal)
-                                e.Graphics.FillRectangle(brush, m_rProgress)
+                                Using brush As New LinearGradientBrush(m_rProgress, quavetiagrey, quavetiagreen, LinearGradientMode.Horizontal)
+                                    e.Graphics.FillRectangle(brush, m_rProgress)
+                                End Using
                             End If
                         End If
                     End If
@@ -347,7 +348,10 @@ Partial Public Class SplashScreen
             ' The region is 10 px smaller than the form, so for a 435x236 client the region is
             ' 425x226 with 10 px rounded corners. The guard skips a zero-size region.
             If System.Math.Abs(Me.Width - 10) > 0 AndAlso System.Math.Abs(Me.Height - 10) > 0 Then
-                Me.Region = Region.FromHrgn(CreateRoundRectRgn(0, 0, System.Math.Abs(Me.Width - 10), System.Math.Abs(Me.Height - 10), 20, 20)) 'round the form edges
+                Dim hRgn As IntPtr = CreateRoundRectRgn(0, 0, System.Math.Abs(Me.Width - 10), System.Math.Abs(Me.Height - 10), 20, 20)
+                Me.Region = Region.FromHrgn(hRgn) 'round the form edges
+                ' The Region holds a copy, so the native region is deleted.
+                DeleteObject(hRgn)
             End If
         Catch ex As Exception
         End Try
@@ -395,6 +399,10 @@ Partial Public Class SplashScreen
     Private Shared Function CreateRoundRectRgn(ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
     End Function
 
+    <DllImport("Gdi32.dll", EntryPoint:="DeleteObject")> _
+    Private Shared Function DeleteObject(ByVal hObject As IntPtr) As Boolean
+    End Function
+
 #End Region
 End Class
 Public Class RegistryAccessInfo
@@ -414,20 +422,21 @@ Public Class RegistryAccessInfo
     Public Shared Function GetStringRegistryValue(ByVal key As String, ByVal defaultValue As String) As String
 
         Try
-            Dim softwareKey As RegistryKey = Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, False)
-            Dim companyKey As RegistryKey = softwareKey.OpenSubKey(COMPANY_NAME, False)
+            Using softwareKey As RegistryKey = Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, False), companyKey As RegistryKey = softwareKey.OpenSubKey(COMPANY_NAME, False)
 
-            If Not companyKey Is Nothing Then
-                Dim appKey As RegistryKey = companyKey.OpenSubKey(APPLICATION_NAME, True)
+                If Not companyKey Is Nothing Then
+                    Using appKey As RegistryKey = companyKey.OpenSubKey(APPLICATION_NAME, True)
 
-                If Not appKey Is Nothing Then
-                    For Each stKey As String In appKey.GetValueNames
-                        If stKey = key Then
-                            Return CType(appKey.GetValue(stKey), String)
+                        If Not appKey Is Nothing Then
+                            For Each stKey As String In appKey.GetValueNames
+                                If stKey = key Then
+                                    Return CType(appKey.GetValue(stKey), String)
+                                End If
+                            Next
                         End If
-                    Next
+                    End Using
                 End If
-            End If
+            End Using
             Return defaultValue
 
         Catch ex As Exception
@@ -443,22 +452,22 @@ Public Class RegistryAccessInfo
     Public Shared Sub SetStringRegistryValue(ByVal key As String, ByVal stringValue As String)
         Try
             ' Get a reference to the software key.
-            Dim softwareKey As RegistryKey = Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, True)
-
             'Create / open the company key
-            Dim companyKey As RegistryKey = softwareKey.CreateSubKey(COMPANY_NAME)
+            Using softwareKey As RegistryKey = Registry.CurrentUser.OpenSubKey(SOFTWARE_KEY, True), companyKey As RegistryKey = softwareKey.CreateSubKey(COMPANY_NAME)
 
-            If Not companyKey Is Nothing Then
+                If Not companyKey Is Nothing Then
 
-                ' Create / open the application key
-                Dim applicationKey As RegistryKey = companyKey.CreateSubKey(APPLICATION_NAME)
+                    ' Create / open the application key
+                    Using applicationKey As RegistryKey = companyKey.CreateSubKey(APPLICATION_NAME)
 
-                If Not applicationKey Is Nothing Then
+                        If Not applicationKey Is Nothing Then
 
-                    ' Store the info
-                    applicationKey.SetValue(key, stringValue)
+                            ' Store the info
+                            applicationKey.SetValue(key, stringValue)
+                        End If
+                    End Using
                 End If
-            End If
+            End Using
         Catch ex As Exception
         End Try
     End Sub

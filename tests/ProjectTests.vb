@@ -34,31 +34,32 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
-    Public Sub MergeWritesAnExeThatRunsWithoutTheDll()
+    Public Sub MergeWritesASignedExeThatRunsWithoutTheDll()
         Dim folder As String = MakeSample()
+        Dim key As String = Path.Combine(folder, "key.snk")
+        Using rsa As New Security.Cryptography.RSACryptoServiceProvider(1024)
+            File.WriteAllBytes(key, rsa.ExportCspBlob(True))
+        End Using
         WithMainWindow("1.0.0",
             Sub(form, dialogs, service)
                 AddFile(form, dialogs, Path.Combine(folder, "app.exe"))
                 form.cbxPlatform.SelectedIndex = 0
+                form.ChkSignKeyFile.Checked = True
+                form.TxtKeyFile.Text = key
                 form.btnMerge.PerformClick()
 
+                ' Merge returns once the merger is done: the output is whole and signed with the key.
                 Dim progress As FrmProgressInfo = CType(Dialogs.Field(form, "progress"), FrmProgressInfo)
+                Dim merged As String = Path.Combine(folder, "app_FuZed.exe")
                 Assert.True(progress.Visible)
                 Assert.Contains("Adding assembly: " & Path.Combine(folder, "lib.dll"), progress.ListProgress.Items.Cast(Of String))
+                Assert.Contains("Ready", progress.ListProgress.Items.Cast(Of String))
+                Assert.Equal(8, Reflection.AssemblyName.GetAssemblyName(merged).GetPublicKeyToken().Length)
                 Assert.Equal("Build report 1: app.exe", service.WaitForLine("Build report"))
 
                 ' The merged exe runs alone in a folder of its own.
-                Dim merged As String = Path.Combine(folder, "app_FuZed.exe")
                 Dim alone As String = Path.Combine(folder, "alone", "app_FuZed.exe")
                 Directory.CreateDirectory(Path.GetDirectoryName(alone))
-                Dim size As Long = 0
-                Dialogs.WaitFor(Function()
-                                    Dim written As Long = If(File.Exists(merged), New FileInfo(merged).Length, 0)
-                                    Threading.Thread.Sleep(500)
-                                    Dim done As Boolean = written > 0 AndAlso written = size
-                                    size = written
-                                    Return done
-                                End Function)
                 File.Copy(merged, alone)
                 Dim run As New ProcessStartInfo(alone) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Using merge As Process = Process.Start(run)
@@ -107,6 +108,28 @@ Public Class ProjectTests
                 Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_NoOutputPath, dialogs.Answered(6))
                 Assert.Equal("Error: " & TELVILIO.My.Resources.Messages.Error_KeyFileNotExists, dialogs.Answered(7))
                 Assert.False(File.Exists(output))
+
+                ' The merger refuses a key file that holds no key: the progress shows the failure.
+                File.WriteAllText(form.TxtKeyFile.Text, "no key")
+                form.ChkSignKeyFile.Checked = True
+                form.btnMerge.PerformClick()
+                Dim progress As FrmProgressInfo = CType(Dialogs.Field(form, "progress"), FrmProgressInfo)
+                Assert.Contains("ERROR: " & TELVILIO.My.Resources.Messages.Error_CantMerge, progress.ListProgress.Items.Cast(Of String))
+                Assert.DoesNotContain("Ready", progress.ListProgress.Items.Cast(Of String))
+                progress.Close()
+
+                ' Without the merger the merge stops, and the form is usable again.
+                Dim merger As String = Path.Combine(Application.StartupPath, "ILMerge.exe")
+                File.Move(merger, merger & ".away")
+                Try
+                    dialogs.Expect("FuZe cannot continue", "OK")
+                    form.btnMerge.PerformClick()
+                    dialogs.WaitUntilAnswered()
+                Finally
+                    File.Move(merger & ".away", merger)
+                End Try
+                Assert.True(form.btnMerge.Enabled AndAlso form.ButAddFile.Enabled)
+                Assert.Equal(Cursors.Default, form.Cursor)
             End Sub)
     End Sub
 
@@ -138,6 +161,7 @@ Public Class ProjectTests
         Dim folder As String = MakeSample()
         Dim project As String = Path.Combine(folder, "sample.telvilio")
         Dim projectAs As String = Path.Combine(folder, "copy.telvilio")
+        Dim fresh As String = Path.Combine(folder, "new.telvilio")
         WithMainWindow("1.0.0",
             Sub(form, dialogs, service)
                 AddFile(form, dialogs, Path.Combine(folder, "app.exe"))
@@ -156,6 +180,17 @@ Public Class ProjectTests
                 ClickItem(form.vmcProjects, "New project")
                 dialogs.WaitUntilAnswered()
                 Assert.Equal("", form.TextBoxMainAssembly.Text & form.TxtKeyFile.Text & form.TxtLogFile.Text & form.TxtOutputPath.Text)
+
+                ' The new project saves none of the old one's files.
+                AddFile(form, dialogs, Path.Combine(folder, "lib.dll"))
+                dialogs.ExpectFile("Select a filename for the TELVILIO project", form.SaveFileDialog, fresh)
+                dialogs.Expect("Save successfull", "OK")
+                ClickItem(form.vmcProjects, "Save project")
+                dialogs.WaitUntilAnswered()
+                Using stream As FileStream = File.OpenRead(fresh)
+                    Dim saved As TELVILIOLinkerProject = CType(New Xml.Serialization.XmlSerializer(GetType(TELVILIOLinkerProject)).Deserialize(stream), TELVILIOLinkerProject)
+                    Assert.Equal(New String() {Path.Combine(folder, "lib.dll")}, saved.Files.Select(Function(f) f.FileName).ToArray())
+                End Using
 
                 For Each saved As String In New String() {project, projectAs}
                     dialogs.ExpectFile("Select an TELVILIO project file", form.OpenFileDialog, saved)

@@ -62,6 +62,12 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub RegistryValueIsTheDefaultBeforeTheProgramsKeyExists()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\QuaveTia", False)
+        Assert.Equal("default", RegistryAccess.GetStringRegistryValue("DotNETFuze", "Value", "default"))
+    End Sub
+
+    <Fact>
     Public Sub FrameworkVersionsListTheInstalledVersionFolders()
         Dim versions As String() = FrameworkVersions.GetVersionsCSV().Split(","c)
         Assert.True(versions.Length > TELVILIO.My.MySettings.Default.FrameworkIndex)

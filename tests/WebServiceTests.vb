@@ -52,7 +52,7 @@ Public Class WebServiceTests
     End Sub
 
     <Fact>
-    Public Sub UpdatesItemSaysUpToDateForTheProgramsVersion()
+    Public Sub UpdatesItemSaysUpToDateOrShowsTheNewVersion()
         WithMainWindow("1.0.0",
             Sub(form, dialogs, service)
                 service.WaitForLine("Version check")
@@ -61,6 +61,14 @@ Public Class WebServiceTests
                 ClickItem(form.vmcHelp, "Updates")
                 dialogs.WaitUntilAnswered()
                 Assert.StartsWith("Version check complete: This version of TELVILIO .NET FuZe is up to date", dialogs.Answered(2))
+
+                ' A version published since the start: the item waits for the check and shows the notice alone.
+                Using newer As New StandInService("9.0.0")
+                    dialogs.Expect("Update available", Sub(f) CType(f, FrmUpdate).btnClose.PerformClick())
+                    ClickItem(form.vmcHelp, "Updates")
+                    dialogs.WaitUntilAnswered()
+                End Using
+                Assert.Equal(4, dialogs.Answered.Count)
             End Sub)
     End Sub
 End Class
