@@ -394,7 +394,6 @@ Public Partial Class MainForm
 #Region "Merging"
     Private Sub ButMerge_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMerge.Click
 
-        Dim sDirOutput As String
         Dim ListFiles As List(Of String)
         Dim psi As ProcessStartInfo
         Dim fi As FileInfo
@@ -483,7 +482,7 @@ Public Partial Class MainForm
 
             ' The build report runs alongside the merge, and any error starting the thread is
             ' ignored so reporting never stops a merge.
-            trd = New Thread(AddressOf ThreadFuzeUsage)
+            trd = New Thread(AddressOf ThreadFuzeBuildTask)
             trd.IsBackground = True
             trd.Priority = ThreadPriority.Highest
 
@@ -497,7 +496,6 @@ Public Partial Class MainForm
 
         'Create assembly parameters for custom (non .net framework) assemblies
         Dim sFiles As String = String.Empty
-        ListFiles = New List(Of String)
         ' The file list comes from the dependency tree, not from ListAssembly.
         ListFiles = TreeviewUtils.GetAssemblyList(TreeViewDependencies, Me.cbxIncludeFramework.Checked)
 
@@ -855,7 +853,7 @@ Public Partial Class MainForm
                     End If
                     ' The node key is the name without extension, and the shown text is item.Name.
                     ' RecursiveLoadAssemblies compares against this key through parentnode.Name.
-                    rootnode = node.Nodes.Add(Path.GetFileNameWithoutExtension(item.Name).ToString, item.Name, internodeimage)
+                    rootnode = node.Nodes.Add(Path.GetFileNameWithoutExtension(item.Name), item.Name, internodeimage)
                     rootnode.Tag = String.Format("File: {0}.dll  Info: {1}", item.Name, item.FullName)
 
                     ' AssemblyList is cleared for each top-level reference, so duplicate detection
@@ -901,23 +899,23 @@ Public Partial Class MainForm
     ''' running CLR. It returns the first hit, or an empty string when there is none.
     ''' </summary>
     Private Function GetFrameworkAssemblyLocation(ByVal assemblyname As String) As String
-        Dim strasblydirectory As String = String.Empty
+        Dim assemblyLocation As String = String.Empty
         If assemblyname.IndexOf(".exe") > -1 Or assemblyname.IndexOf(".dll") > -1 Then
             'Everything checks out fine
-            strasblydirectory = assemblyname
+            assemblyLocation = assemblyname
         Else
             'return the path with the assemblies
-            Dim rungimcaller As String
+            Dim runtimeDirectory As String
 
-            rungimcaller = System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()
+            runtimeDirectory = System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory()
             'check if it contains the missing assembly.
             Dim files As String()
-            files = System.IO.Directory.GetFiles(rungimcaller, assemblyname & ".dll")
-            If files.Length > 0 Then strasblydirectory = files(0)
+            files = System.IO.Directory.GetFiles(runtimeDirectory, assemblyname & ".dll")
+            If files.Length > 0 Then assemblyLocation = files(0)
 
         End If
 
-        Return strasblydirectory
+        Return assemblyLocation
     End Function
 
     Private Sub RecursiveLoadAssemblies(ByVal parentnode As TreeNode, ByVal assemblyname As String)
@@ -935,10 +933,10 @@ Public Partial Class MainForm
         ' stays a leaf. References by simple name that are not framework dlls are therefore not
         ' followed.
         If fullassemblypath.Trim.Length > 0 Then
-            Dim filez As Assembly = Assembly.LoadFile(fullassemblypath)
+            Dim loadedAssembly As Assembly = Assembly.LoadFile(fullassemblypath)
 
 
-            Dim reflist As AssemblyName() = filez.GetReferencedAssemblies()
+            Dim reflist As AssemblyName() = loadedAssembly.GetReferencedAssemblies()
             For Each item As AssemblyName In reflist
 
                 ' This is the same token test as in LoadAssembliesToTreeview. Keep the two lists
@@ -964,7 +962,7 @@ Public Partial Class MainForm
                 Else
                     newassemblyname = item.Name.ToLower
 
-                    node = parentnode.Nodes.Add(Path.GetFileNameWithoutExtension(item.Name).ToString, item.Name, internodeimage)
+                    node = parentnode.Nodes.Add(Path.GetFileNameWithoutExtension(item.Name), item.Name, internodeimage)
                     node.Tag = String.Format("File: {0}.dll  Info: {1}", item.Name, item.FullName)
                     AssemblyList.Add(String.Format("{0}.dll", newassemblyname))
 
@@ -1045,7 +1043,6 @@ Public Partial Class MainForm
         If e.Item.Text = "Save project as" Then
             If ListAssembly.Items.Count > 0 Or TextBoxMainAssembly.Text.Trim.Length > 0 Then
                 If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    Dim esslink As New TELVILIOLinkerProject()
                     SaveProject(SaveFileDialog.FileName)
                     ToolStripStatusLabel.Text = "Project: " & SaveFileDialog.FileName
                     ToolStripStatusLabelLastSaved.Text = "Last saved: " & Date.Now.ToString("d")
@@ -1160,7 +1157,7 @@ Public Partial Class MainForm
         End Try
     End Sub
 
-    Private Sub ThreadFuzeUsage()
+    Private Sub ThreadFuzeBuildTask()
         Try
             Dim wsc As New WebserviceCaller()
 
@@ -1180,9 +1177,7 @@ Public Partial Class MainForm
                 Dim notify As New FrmUpdate
                 notify.RetrievedVersionString = wsc.RetrievedVersionString
 
-                Dim desktopTaskbarLocation As New Rectangle()
-
-                desktopTaskbarLocation = Screen.PrimaryScreen.WorkingArea
+                Dim desktopTaskbarLocation As Rectangle = Screen.PrimaryScreen.WorkingArea
                 ' Places the notice 100 px in from the right of the primary working area, flush
                 ' with its bottom edge. For example, a 1920x1040 area and a 300x120 form give Top
                 ' 920 and Left 1520.
