@@ -25,10 +25,10 @@ Partial Class FrmOptions
         Me.TabControlMaster = New System.Windows.Forms.TabControl
         Me.TabPageFramework = New System.Windows.Forms.TabPage
         Me.Label6 = New System.Windows.Forms.Label
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.ButtonFramework45 = New System.Windows.Forms.Button
         Me.TextBoxFramework45 = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.ButtonFramework10 = New System.Windows.Forms.Button
         Me.TextBoxFramework10 = New System.Windows.Forms.TextBox
         Me.LblTargetFramework = New System.Windows.Forms.Label
         Me.CboTargetFramework = New System.Windows.Forms.ComboBox
@@ -71,10 +71,10 @@ Partial Class FrmOptions
         'TabPageFramework
         '
         Me.TabPageFramework.Controls.Add(Me.Label6)
-        Me.TabPageFramework.Controls.Add(Me.Button2)
+        Me.TabPageFramework.Controls.Add(Me.ButtonFramework45)
         Me.TabPageFramework.Controls.Add(Me.TextBoxFramework45)
         Me.TabPageFramework.Controls.Add(Me.Label5)
-        Me.TabPageFramework.Controls.Add(Me.Button1)
+        Me.TabPageFramework.Controls.Add(Me.ButtonFramework10)
         Me.TabPageFramework.Controls.Add(Me.TextBoxFramework10)
         Me.TabPageFramework.Controls.Add(Me.LblTargetFramework)
         Me.TabPageFramework.Controls.Add(Me.CboTargetFramework)
@@ -107,14 +107,14 @@ Partial Class FrmOptions
         Me.Label6.TabIndex = 20
         Me.Label6.Text = "Location for .NET framework 4.5"
         '
-        'Button2
+        'ButtonFramework45
         '
-        Me.Button2.Image = Global.TELVILIO.My.Resources.Resources.IconFolder
-        Me.Button2.Location = New System.Drawing.Point(553, 361)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(39, 38)
-        Me.Button2.TabIndex = 19
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.ButtonFramework45.Image = Global.TELVILIO.My.Resources.Resources.IconFolder
+        Me.ButtonFramework45.Location = New System.Drawing.Point(553, 361)
+        Me.ButtonFramework45.Name = "ButtonFramework45"
+        Me.ButtonFramework45.Size = New System.Drawing.Size(39, 38)
+        Me.ButtonFramework45.TabIndex = 19
+        Me.ButtonFramework45.UseVisualStyleBackColor = True
         '
         'TextBoxFramework45
         '
@@ -132,14 +132,14 @@ Partial Class FrmOptions
         Me.Label5.TabIndex = 17
         Me.Label5.Text = "Location for .NET framework 1.0"
         '
-        'Button1
+        'ButtonFramework10
         '
-        Me.Button1.Image = Global.TELVILIO.My.Resources.Resources.IconFolder
-        Me.Button1.Location = New System.Drawing.Point(553, 30)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(39, 38)
-        Me.Button1.TabIndex = 16
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.ButtonFramework10.Image = Global.TELVILIO.My.Resources.Resources.IconFolder
+        Me.ButtonFramework10.Location = New System.Drawing.Point(553, 30)
+        Me.ButtonFramework10.Name = "ButtonFramework10"
+        Me.ButtonFramework10.Size = New System.Drawing.Size(39, 38)
+        Me.ButtonFramework10.TabIndex = 16
+        Me.ButtonFramework10.UseVisualStyleBackColor = True
         '
         'TextBoxFramework10
         '
@@ -361,10 +361,10 @@ Partial Class FrmOptions
     Friend WithEvents LblTargetFramework As System.Windows.Forms.Label
     Friend WithEvents CboTargetFramework As System.Windows.Forms.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonFramework10 As System.Windows.Forms.Button
     Friend WithEvents TextBoxFramework10 As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonFramework45 As System.Windows.Forms.Button
     Friend WithEvents TextBoxFramework45 As System.Windows.Forms.TextBox
     Friend WithEvents TabPageGeneral As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -98,14 +98,14 @@ Public Class FrmOptions
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ButtonFramework10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFramework10.Click
         Me.FolderBrowserDialog.SelectedPath = Me.TextBoxFramework10.Text
         If Me.FolderBrowserDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.TextBoxFramework10.Text = Me.FolderBrowserDialog.SelectedPath
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub ButtonFramework45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFramework45.Click
         Me.FolderBrowserDialog.SelectedPath = Me.TextBoxFramework45.Text
         If Me.FolderBrowserDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.TextBoxFramework45.Text = Me.FolderBrowserDialog.SelectedPath
