@@ -46,7 +46,7 @@ Public Class FrmProgressInfo
         Me.ListProgress.TopIndex = Me.ListProgress.Items.Count - 1
     End Sub
 
-    Public Sub AddPercentate(ByVal percent As Integer)
+    Public Sub AddPercentage(ByVal percent As Integer)
         Me.ProgressBarMerge.Value = percent
     End Sub
 

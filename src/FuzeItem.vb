@@ -287,7 +287,7 @@ Public Class TreeviewUtils
     ''' <summary>
     ''' Level order: every top-level node comes first, then their children, and so on.
     ''' </summary>
-    Public Shared Function FlattenBreath(ByVal tree As TreeView) As List(Of TreeNode)
+    Public Shared Function FlattenBreadth(ByVal tree As TreeView) As List(Of TreeNode)
         Dim theTreeViewFlattened As New List(Of TreeNode)()
         Dim theTreeQueue As New Queue(Of TreeNode)()
 
@@ -404,7 +404,6 @@ Public Class assemblymember
             _publickeytoken = value
         End Set
     End Property
-    Private _sub As String
     Private _assemblylocation As String
     Public Property AssemblyLocation() As String
         Get

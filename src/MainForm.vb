@@ -1220,7 +1220,7 @@ Public Partial Class MainForm
     ''' thread.
     ''' </summary>
     Private Sub WorkerILMerge_ProgressChanged(sender As Object, e As Global.System.ComponentModel.ProgressChangedEventArgs) Handles WorkerILMerge.ProgressChanged
-        progress.AddPercentate(e.ProgressPercentage)
+        progress.AddPercentage(e.ProgressPercentage)
     End Sub
 
     Private Sub Incorporate()

@@ -11,7 +11,6 @@ Imports Microsoft.Win32
 Partial Public Class SplashScreen
     Private quavetiagrey As Color = ColorTranslator.FromHtml("#444349")
     Private quavetiagreen As Color = ColorTranslator.FromHtml("#0d8a2e")
-    Private esssingleton As ESSingleton
 
 #Region "Fields"
 
